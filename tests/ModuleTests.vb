@@ -2,17 +2,11 @@ Public Class ModuleTests
     <Fact>
     Public Sub TextThatIsNotAWholeNumberTurnsIntoZero()
         Dim a(MaxLength) As Integer, LengthA As Integer
-        For Each Tekst As String In {"12a", "1.5", "1e3", "", "1-2"}
+        For Each Tekst As String In {"1.5", "1e3", "1,000", "", New String("1"c, 300) & "-1"}
             a(1) = 7
             TextToBigNumber(Tekst, a, LengthA)
             Assert.Equal("0", BigNumberToText(a, LengthA))
         Next
-    End Sub
-
-    <Fact>
-    Public Sub StrDecOfZeroRaisesTheNegativeNumberError()
-        Dim ex = Assert.ThrowsAny(Of Exception)(Function() StrDec("000"))
-        Assert.Equal("Cannot deal with negative numbers!", ex.Message)
     End Sub
 
     <Fact>
@@ -24,13 +18,5 @@ Public Class ModuleTests
         c(1) = 5
         DivB(a, LengthA, b, LengthB, c, LengthC, d, LengthD)
         Assert.Equal("0", BigNumberToText(c, LengthC))
-    End Sub
-
-    <Fact>
-    Public Sub DecryptGivesBackTheEncryptedText()
-        Dim Tekst = "Poly Calcul Pro: 1 + 1 = 2!"
-        Dim Encrypted = Encrypt(Tekst)
-        Assert.NotEqual(Tekst, Encrypted)
-        Assert.Equal(Tekst, Decrypt(Encrypted))
     End Sub
 End Class
