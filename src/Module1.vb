@@ -136,7 +136,7 @@ Module Module1
                 sRes = plus(sRes, psBuffer(Int(Mid(sB, i, 1))) + New String("0", iLenB - i))
             End If
         Next
-        multi = sRes
+        multi = StrTrim(sRes)
     End Function
 
     '==================================Division Algorithm=================================================

@@ -79,7 +79,7 @@ Module Module2
             End If
 
             DuzinaTeksta = Microsoft.VisualBasic.Len(Tekst1)
-            If DuzinaTeksta \ 4 * 4 = DuzinaTeksta Then
+            If (DuzinaTeksta \ 4) * 4 = DuzinaTeksta Then
                 LengthA = DuzinaTeksta \ 4
                 For i = 1 To LengthA
                     a(i) = Microsoft.VisualBasic.Mid(Tekst1, DuzinaTeksta - i * 4 + 1, 4)
@@ -253,6 +253,7 @@ Module Module2
             c(1) = 0
             LengthC = 1
             c(0) = 0
+            CopyB(a, LengthA, d, LengthD)
         ElseIf Razlika = 0 Then
             c(1) = 1
             LengthC = 1
@@ -308,6 +309,7 @@ Module Module2
         Next i
         CopyB(Pom2, LengthPom2, d, LengthD)
         TextToBigNumber(Tekst3, c, LengthC)
+        If c(LengthC) = 0 Then LengthC = LengthC - 1
     End Sub
 
     'Вычисляет c = a + b для неотрицательных больших целых a и b. Каждый элемент массива хранит 4 десятичные цифры (основание 10000).

@@ -13,9 +13,12 @@ Public Class Form1Tests
     <Theory>
     <InlineData("A + B", "-123456789", "98765432101", "", "98641975312")>
     <InlineData("A + B", "12abc", "5", "", "5")>
+    <InlineData("A + B", "9999", "1", "", "10000")>
     <InlineData("A - B", "12345", "-678901234", "", "678913579")>
     <InlineData("A * B", "-123456789012345", "-98765", "", "12193209766804253925")>
     <InlineData("A / B", "1000000007", "12345", "", "81004 remainder 5627")>
+    <InlineData("A / B", "12345", "7", "", "1763 remainder 4")>
+    <InlineData("A / B", "251", "659", "", "0 remainder 251")>
     <InlineData("A ^ B", "-7", "5", "", "-16807")>
     <InlineData("A!", "25", "", "", "15511210043330985984000000")>
     <InlineData("Square root of A", "123456789", "", "", "11111 remainder 2468")>
@@ -26,6 +29,7 @@ Public Class Form1Tests
     <InlineData("A - 1", "0", "", "", "Cannot deal with negative numbers!")>
     <InlineData("A > B", "100", "99", "", "True")>
     <InlineData("A << B", "5", "4", "", "80")>
+    <InlineData("A << B", "3", "3", "", "24")>
     <InlineData("A >> B", "1000", "3", "", "125")>
     <InlineData("A XOR B", "9A", "3F", "", "A5")>
     <InlineData("A AND B", "9A", "3F", "", "1A")>
