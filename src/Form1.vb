@@ -27,6 +27,7 @@ Public Class Form1
             Case "A AND B" : Return BooleanOperation(A, B, "AND")
             Case "A OR B" : Return BooleanOperation(A, B, "OR")
             Case "NOT A" : Return BooleanOperation(A, "", "NOT")
+            'pgcd takes untyped values, which would compare as text: the fields become numbers first.
             Case "gcd(A, B)" : Return pgcd(CDbl(A), CDbl(B))
             Case "lcm(A, B)" : Return ppcm(A, B)
             Case "Apothem (side A, C sides)" : Return Rou(apot(A, C))
