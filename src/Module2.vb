@@ -220,6 +220,7 @@ Module Module2
         'Пусть a, b целые числа. Вычисляется c = a \ b.
         'Если знаки чисел a и b одни и те же, то a \ b = + c. Если знаки чисел a и b не одинаковы, то = -c.
         DivB(a, LengthA, b, LengthB, c, LengthC, d, LengthD)
+        If LengthD > 1 Or d(1) > 0 Then d(0) = a(0)
         If a(0) = 0 And b(0) = 0 Or a(0) < 0 And b(0) < 0 Then
             c(0) = 0
         ElseIf LengthC = 1 And c(1) = 0 Then
@@ -230,11 +231,13 @@ Module Module2
     End Sub
 
     Sub DivB(ByRef a() As Integer, ByRef LengthA As Integer, ByRef b() As Integer, ByRef LengthB As Integer, ByRef c() As Integer, ByRef LengthC As Integer, ByRef d() As Integer, ByRef LengthD As Integer)
-        'Пусть a, b целые числа. Число a делится нацело на b, a = b*c+d. При b = 0 получается c = 0.
+        'Пусть a, b целые числа. Число a делится нацело на b, a = b*c+d. При b = 0 получается c = 0 и d = a.
+        TextToBigNumber("0", d, LengthD)
         If LengthB = 1 And b(1) = 0 Then
             c(1) = 0
             LengthC = 1
             c(0) = 0
+            CopyB(a, LengthA, d, LengthD)
             Exit Sub
         End If
         If LengthB = 1 And b(1) = 1 Then

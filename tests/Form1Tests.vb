@@ -19,6 +19,8 @@ Public Class Form1Tests
     <InlineData("A / B", "1000000007", "12345", "", "81004 remainder 5627")>
     <InlineData("A / B", "12345", "7", "", "1763 remainder 4")>
     <InlineData("A / B", "251", "659", "", "0 remainder 251")>
+    <InlineData("A / B", "123", "0", "", "0 remainder 123")>
+    <InlineData("A / B", "-427125", "99", "", "-4314 remainder -39")>
     <InlineData("A ^ B", "-7", "5", "", "-16807")>
     <InlineData("A!", "25", "", "", "15511210043330985984000000")>
     <InlineData("Square root of A", "123456789", "", "", "11111 remainder 2468")>

@@ -19,4 +19,17 @@ Public Class ModuleTests
         DivB(a, LengthA, b, LengthB, c, LengthC, d, LengthD)
         Assert.Equal("0", BigNumberToText(c, LengthC))
     End Sub
+
+    <Fact>
+    Public Sub DivisionWritesTheRemainderOverTheOneBefore()
+        Dim a(MaxLength), b(MaxLength), c(MaxLength), d(MaxLength) As Integer
+        Dim LengthA, LengthB, LengthC, LengthD As Integer
+        For Each Pair As String() In {New String() {"7", "1"}, New String() {"0", "7"}, New String() {"-77", "77"}}
+            TextToBigNumber(Pair(0), a, LengthA)
+            TextToBigNumber(Pair(1), b, LengthB)
+            TextToBigNumber("9", d, LengthD)
+            DivB(a, LengthA, b, LengthB, c, LengthC, d, LengthD)
+            Assert.Equal("0", BigNumberToText(d, LengthD))
+        Next
+    End Sub
 End Class
