@@ -162,7 +162,10 @@ Module Module2
 
     'Пусть a, b целые числа. Вычисляется c = a + b с учетом знаков a(0) и b(0).
     Sub AddBSigned(ByRef a() As Integer, ByRef LengthA As Integer, ByRef b() As Integer, ByRef LengthB As Integer, ByRef c() As Integer, ByRef LengthC As Integer)
-        If a(0) = 0 And b(0) = 0 Then AddB(a, LengthA, b, LengthB, c, LengthC)
+        If a(0) = 0 And b(0) = 0 Then
+            AddB(a, LengthA, b, LengthB, c, LengthC)
+            c(0) = 0
+        End If
         If a(0) < 0 And b(0) < 0 Then
             AddB(a, LengthA, b, LengthB, c, LengthC)
             c(0) = -1
@@ -475,6 +478,7 @@ Module Module2
         Dim i As Integer
         c(1) = 1
         LengthC = 1
+        c(0) = 0
         For i = 2 To Ulaz
             Pom4(1) = i
             LengthPom4 = 1

@@ -32,4 +32,18 @@ Public Class ModuleTests
             Assert.Equal("0", BigNumberToText(d, LengthD))
         Next
     End Sub
+
+    <Fact>
+    Public Sub APositiveResultClearsTheSignThatTheArrayHeld()
+        Dim a(MaxLength), b(MaxLength), c(MaxLength) As Integer
+        Dim LengthA, LengthB, LengthC As Integer
+        TextToBigNumber("5", a, LengthA)
+        TextToBigNumber("7", b, LengthB)
+        TextToBigNumber("-1", c, LengthC)
+        AddBSigned(a, LengthA, b, LengthB, c, LengthC)
+        Assert.Equal("12", BigNumberToText(c, LengthC))
+        TextToBigNumber("-1", c, LengthC)
+        Factorial(1, c, LengthC)
+        Assert.Equal("1", BigNumberToText(c, LengthC))
+    End Sub
 End Class
