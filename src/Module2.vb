@@ -271,7 +271,7 @@ Module Module2
 
     Sub DivBInt(ByRef a() As Integer, ByRef LengthA As Integer, ByRef b() As Integer, ByRef LengthB As Integer, ByRef c() As Integer, ByRef LengthC As Integer, ByRef d() As Integer, ByRef LengthD As Integer)
         'Пусть a, b целые числа. Число a делится нацело на b, a = b * c + d. Деление выполняется по десятичным цифрам числа a.
-        Dim i, Cifra, DuzinaTeksta As Integer, Tekst1, Tekst2, Tekst3, Tekst4 As String
+        Dim i, Cifra, DuzinaTeksta, DuzinaTeksta2 As Integer, Tekst1, Tekst2, Tekst3, Tekst4 As String
         'Переменная Cifra - очередная цифра частного.
         'Константа K10=10 используется для умножения на 10.
         'Остаток Pom2 переносится к следующей цифре по формуле Pom2 = 10 * Pom2 + цифра: 10 * Pom2 = Pom2 * K10.
@@ -282,13 +282,11 @@ Module Module2
         Tekst2 = BigNumberToText(b, LengthB)
         If Microsoft.VisualBasic.Left(Tekst1, 1) = "-" Then Tekst1 = Microsoft.VisualBasic.Right(Tekst1, Microsoft.VisualBasic.Len(Tekst1) - 1)
         'В записи Tekst3 & Format(Cifra, "0") используется конкатенация текстовых переменных.
-        Dim strLength As Integer
-        Dim LeftAdjustedLength As Integer
-        strLength = Microsoft.VisualBasic.Len(Tekst1)
-        LeftAdjustedLength = Microsoft.VisualBasic.Len(Tekst2)
+        DuzinaTeksta = Microsoft.VisualBasic.Len(Tekst1)
+        DuzinaTeksta2 = Microsoft.VisualBasic.Len(Tekst2)
         Cifra = 0
         ' Get a substring of Tekst1 from the beginning of the text
-        Tekst4 = Microsoft.VisualBasic.Left(Tekst1, LeftAdjustedLength)
+        Tekst4 = Microsoft.VisualBasic.Left(Tekst1, DuzinaTeksta2)
         TextToBigNumber(Tekst4, Pom2, LengthPom2)
         Do While CompareB(Pom2, LengthPom2, b, LengthB) >= 0
             Cifra = Cifra + 1
@@ -297,10 +295,10 @@ Module Module2
         Loop
         Tekst3 = Microsoft.VisualBasic.Compatibility.VB6.Format(Cifra, "0")
         'Для каждой следующей цифры числа a вычисляется очередная цифра частного; в Pom2 остается остаток d.
-        For i = 1 To strLength - LeftAdjustedLength
+        For i = 1 To DuzinaTeksta - DuzinaTeksta2
             Cifra = 0
             MultB(Pom2, LengthPom2, K10, 1, Pom1, LengthPom1)
-            Tekst4 = Microsoft.VisualBasic.Mid(Tekst1, LeftAdjustedLength + i, 1)
+            Tekst4 = Microsoft.VisualBasic.Mid(Tekst1, DuzinaTeksta2 + i, 1)
             TextToBigNumber(Tekst4, Pom2, LengthPom2)
             BigNumberToText(Pom1, LengthPom1)
             BigNumberToText(Pom2, LengthPom2)
@@ -322,7 +320,7 @@ Module Module2
     Sub AddB(ByRef a() As Integer, ByRef LengthA As Integer, ByRef b() As Integer, ByRef LengthB As Integer, ByRef c() As Integer, ByRef LengthC As Integer)
         'Переменная d - перенос в следующий разряд.
         Dim d As Integer = 0
-        Dim i, e, strLength As Integer
+        Dim i, e, j As Integer
         'Если i>LengthB, то b(i)=0.
         If LengthA > LengthB Then
             LengthC = LengthA + 1
@@ -332,19 +330,19 @@ Module Module2
                 c(i) = c(i) Mod 10000
             Next i
 
-            strLength = LengthB + 1
+            j = LengthB + 1
 
-            While d > 0 And strLength <= LengthA
-                c(strLength) = a(strLength) + d
-                d = c(strLength) \ 10000
-                c(strLength) = c(strLength) Mod 10000
-                strLength = strLength + 1
+            While d > 0 And j <= LengthA
+                c(j) = a(j) + d
+                d = c(j) \ 10000
+                c(j) = c(j) Mod 10000
+                j = j + 1
             End While
 
-            If strLength > LengthA Then
-                c(strLength) = d
+            If j > LengthA Then
+                c(j) = d
             Else
-                For e = strLength To LengthA
+                For e = j To LengthA
                     c(e) = a(e)
                 Next e
                 c(LengthA + 1) = 0
@@ -356,19 +354,19 @@ Module Module2
                 d = c(i) \ 10000
                 c(i) = c(i) Mod 10000
             Next i
-            strLength = LengthA + 1
+            j = LengthA + 1
 
-            While d > 0 And strLength <= LengthB
-                c(strLength) = b(strLength) + d
-                d = c(strLength) \ 10000
-                c(strLength) = c(strLength) Mod 10000
-                strLength = strLength + 1
+            While d > 0 And j <= LengthB
+                c(j) = b(j) + d
+                d = c(j) \ 10000
+                c(j) = c(j) Mod 10000
+                j = j + 1
             End While
 
-            If strLength > LengthB Then
-                c(strLength) = d
+            If j > LengthB Then
+                c(j) = d
             Else
-                For e = strLength To LengthB
+                For e = j To LengthB
                     c(e) = b(e)
                 Next e
                 c(LengthB + 1) = 0
@@ -381,17 +379,17 @@ Module Module2
     Sub MinusBV(ByRef a() As Integer, ByRef LengthA As Integer, ByRef b() As Integer, ByRef LengthB As Integer, ByRef c() As Integer, ByRef LengthC As Integer) '
         'Переменная d - заем из следующего разряда.
         Dim d As Integer = 0
-        Dim strLength, e As Integer, f As Integer
+        Dim i, e As Integer, f As Integer
         LengthC = LengthA
-        For strLength = 1 To LengthB
-            c(strLength) = a(strLength) - b(strLength) - d
-            If c(strLength) < 0 Then
-                c(strLength) = c(strLength) + 10000
+        For i = 1 To LengthB
+            c(i) = a(i) - b(i) - d
+            If c(i) < 0 Then
+                c(i) = c(i) + 10000
                 d = 1
             Else
                 d = 0
             End If
-        Next strLength
+        Next i
 
         e = LengthB + 1
         Do While d > 0 And e <= LengthA
@@ -450,19 +448,19 @@ Module Module2
         End If
 
         Dim d As Integer = 0
-        Dim strLength, ii As Integer
-        For strLength = 1 To LengthA + LengthB
-            Pom0(strLength) = 0
-        Next strLength
+        Dim i, j As Integer
+        For i = 1 To LengthA + LengthB
+            Pom0(i) = 0
+        Next i
 
-        For ii = 1 To LengthB
-            For strLength = 1 To LengthA
-                Pom0(ii + strLength - 1) = Pom0(ii + strLength - 1) + a(strLength) * b(ii)
-                d = Pom0(ii + strLength - 1) \ 10000
-                Pom0(ii + strLength - 1) = Pom0(ii + strLength - 1) Mod 10000
-                Pom0(ii + strLength) = Pom0(ii + strLength) + d
+        For j = 1 To LengthB
+            For i = 1 To LengthA
+                Pom0(j + i - 1) = Pom0(j + i - 1) + a(i) * b(j)
+                d = Pom0(j + i - 1) \ 10000
+                Pom0(j + i - 1) = Pom0(j + i - 1) Mod 10000
+                Pom0(j + i) = Pom0(j + i) + d
             Next
-        Next ii
+        Next j
 
         LengthPom0 = LengthA + LengthB
 
