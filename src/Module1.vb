@@ -348,7 +348,7 @@ ByRef sC As String) As String
         sRes = StrPowMod(sA, StrHalf(sB), sC)
         sRes = StrMod(multi(sRes, sRes), sC)
         ' Square-and-multiply on the halved exponent. An odd exponent needs one more factor of sA.
-        If StrStraight(sB) Then
+        If StrEven(sB) Then
             StrPowMod = sRes
             Exit Function
         End If
@@ -383,9 +383,9 @@ ByRef sC As String) As String
         Next
         StrHalf = StrTrim(sRes)
     End Function
-    Public Function StrStraight(ByRef sA As String) As Boolean
+    Public Function StrEven(ByRef sA As String) As Boolean
         ' True when the last digit is even.
-        StrStraight = (Int(Right(sA, 1)) Mod 2 = 0)
+        StrEven = (Int(Right(sA, 1)) Mod 2 = 0)
     End Function
     '==================================Boolean Function=========================================================
     Public Function BooleanOperation(ByVal sA As String, ByVal sB As String, ByRef [Operator] As String) As String
