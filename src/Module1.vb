@@ -1,5 +1,5 @@
 Module Module1
-    Private Const BigNumbers As String = "0123456789ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz{|"
+    Private Const Digits As String = "0123456789ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz{|"
 
 #Region "Addition Algorithm"
     '==================================Addition Algorithm============================================
@@ -401,25 +401,25 @@ ByRef sC As String) As String
             sA = New String("0", iLenB - iLenA) + sA
             iLenA = iLenB
         End If
-        ' Each character is read as its position in BigNumbers. NOT flips only the low four bits.
+        ' Each character is read as its position in Digits. NOT flips only the low four bits.
         ' The shorter operand is left-padded with "0", and an unrecognised operator yields "0".
         For i = 1 To iLenA
             Select Case [Operator]
                 Case "XOR"
-                    dex = (InStr(1, BigNumbers, Mid(sA, i, 1), CompareMethod.Binary) - 1) Xor
-                        (InStr(1, BigNumbers, Mid(sB, i, 1), CompareMethod.Binary) - 1)
-                    sRes = sRes + Mid(BigNumbers, dex + 1, 1)
+                    dex = (InStr(1, Digits, Mid(sA, i, 1), CompareMethod.Binary) - 1) Xor
+                        (InStr(1, Digits, Mid(sB, i, 1), CompareMethod.Binary) - 1)
+                    sRes = sRes + Mid(Digits, dex + 1, 1)
                 Case "AND"
-                    dex = (InStr(1, BigNumbers, Mid(sA, i, 1), CompareMethod.Binary) - 1) And
-                        (InStr(1, BigNumbers, Mid(sB, i, 1), CompareMethod.Binary) - 1)
-                    sRes = sRes + Mid(BigNumbers, dex + 1, 1)
+                    dex = (InStr(1, Digits, Mid(sA, i, 1), CompareMethod.Binary) - 1) And
+                        (InStr(1, Digits, Mid(sB, i, 1), CompareMethod.Binary) - 1)
+                    sRes = sRes + Mid(Digits, dex + 1, 1)
                 Case "OR"
-                    dex = (InStr(1, BigNumbers, Mid(sA, i, 1), CompareMethod.Binary) - 1) Or
-                        (InStr(1, BigNumbers, Mid(sB, i, 1), CompareMethod.Binary) - 1)
-                    sRes = sRes + Mid(BigNumbers, dex + 1, 1)
+                    dex = (InStr(1, Digits, Mid(sA, i, 1), CompareMethod.Binary) - 1) Or
+                        (InStr(1, Digits, Mid(sB, i, 1), CompareMethod.Binary) - 1)
+                    sRes = sRes + Mid(Digits, dex + 1, 1)
                 Case "NOT"
-                    dex = (InStr(1, BigNumbers, Mid(sA, i, 1), CompareMethod.Binary) - 1) Xor 15
-                    sRes = sRes + Mid(BigNumbers, dex + 1, 1)
+                    dex = (InStr(1, Digits, Mid(sA, i, 1), CompareMethod.Binary) - 1) Xor 15
+                    sRes = sRes + Mid(Digits, dex + 1, 1)
             End Select
         Next
         BooleanOperation = StrTrim(sRes)
