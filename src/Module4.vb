@@ -13,11 +13,6 @@ Module Module4
         Return sha.ComputeHash(Encoding.ASCII.GetBytes(FileContent))
     End Function
 
-    Function string3(ByVal FileContent As String) As Byte()
-        Dim sha As New SHA384Managed()
-        Return sha.ComputeHash(Encoding.ASCII.GetBytes(FileContent))
-    End Function
-
     Function MD5string2(ByVal FileContent As String) As Byte()
         Dim sha As New SHA512Managed()
         Return sha.ComputeHash(Encoding.ASCII.GetBytes(FileContent))
@@ -42,9 +37,5 @@ Module Module4
 
     Function str2(ByVal str12 As String) As String
         Return ByteArrayToString(string2(str12)).ToLower()
-    End Function
-
-    Function str3(ByVal str22 As String) As String
-        Return ByteArrayToString(string3(str22)).ToLower()
     End Function
 End Module
