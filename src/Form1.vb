@@ -38,9 +38,9 @@ Public Class Form1
             Case "tan A" : Return Tanc(A)
             Case "A degrees to radians" : Return Rou(cdr(A))
             Case "A radians to degrees" : Return Rou(crd(A))
-            Case "SHA-256 of A" : Return str1(A)
-            Case "SHA-384 of A" : Return str2(A)
-            Case "SHA-512 of A" : Return MD5string(A)
+            Case "SHA-256 of A" : Return SHA256String(A)
+            Case "SHA-384 of A" : Return SHA384String(A)
+            Case "SHA-512 of A" : Return SHA512String(A)
             Case "Encrypt A" : Return Encrypt(A)
             Case "Decrypt A" : Return Decrypt(A)
         End Select

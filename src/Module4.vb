@@ -3,19 +3,19 @@ Imports System.Text
 
 Module Module4
     'Functions that compute SHA-256, SHA-384 and SHA-512 hashes of a string of ASCII characters.
-    Function string1(ByVal FileContent As String) As Byte()
+    Function SHA256Hash(ByVal Text As String) As Byte()
         Dim sha As New SHA256Managed()
-        Return sha.ComputeHash(Encoding.ASCII.GetBytes(FileContent))
+        Return sha.ComputeHash(Encoding.ASCII.GetBytes(Text))
     End Function
 
-    Function string2(ByVal FileContent As String) As Byte()
+    Function SHA384Hash(ByVal Text As String) As Byte()
         Dim sha As New SHA384Managed()
-        Return sha.ComputeHash(Encoding.ASCII.GetBytes(FileContent))
+        Return sha.ComputeHash(Encoding.ASCII.GetBytes(Text))
     End Function
 
-    Function MD5string2(ByVal FileContent As String) As Byte()
+    Function SHA512Hash(ByVal Text As String) As Byte()
         Dim sha As New SHA512Managed()
-        Return sha.ComputeHash(Encoding.ASCII.GetBytes(FileContent))
+        Return sha.ComputeHash(Encoding.ASCII.GetBytes(Text))
     End Function
 
     Function ByteArrayToString(ByVal Value As Byte()) As String
@@ -27,15 +27,15 @@ Module Module4
         Return sb.ToString()
     End Function
 
-    Function MD5string(ByVal MD5string1 As String) As String
-        Return ByteArrayToString(MD5string2(MD5string1)).ToLower()
+    Function SHA512String(ByVal Text As String) As String
+        Return ByteArrayToString(SHA512Hash(Text)).ToLower()
     End Function
 
-    Function str1(ByVal str12 As String) As String
-        Return ByteArrayToString(string1(str12)).ToLower()
+    Function SHA256String(ByVal Text As String) As String
+        Return ByteArrayToString(SHA256Hash(Text)).ToLower()
     End Function
 
-    Function str2(ByVal str12 As String) As String
-        Return ByteArrayToString(string2(str12)).ToLower()
+    Function SHA384String(ByVal Text As String) As String
+        Return ByteArrayToString(SHA384Hash(Text)).ToLower()
     End Function
 End Module
